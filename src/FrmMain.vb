@@ -274,8 +274,8 @@ Public Class FrmMain
             szFile = Ask_file()
             Dim szFile_name = System.IO.Path.GetFileNameWithoutExtension(szFile)
             ' The extension is dropped for the controller name, e.g. "C:\p\door.cn" becomes
-            ' szDefaultPathNC & "\door". If the dialog was cancelled, szFile is empty and empty
-            ' names reach the copy.
+            ' szDefaultPathNC & "\door". If the dialog was cancelled, szFile is empty and the copy
+            ' sends nothing.
             Dim szNuovafile = IniRead.szDefaultPathNC & "\" & szFile_name
             M_state_machine.my_f_____copy_file_to_nc(szFile, szNuovafile)
         Else

@@ -90,6 +90,7 @@ Module M_state_machine
         Dim rr As Short = CnOsai.ReadShortVar(var_read, 1)
         ss = ss + Chr(13) + Chr(10)
         ss = ss + "Variabile " + IniRead.nVar_NC_state.ToString + ": " + rr.ToString
+        FrmMain.LblMapoIOB.Text = ss
 
         ' --------------------------------------------------------------------------------------------------------
     End Sub
@@ -144,8 +145,15 @@ Module M_state_machine
     ' --------------------------------------------------------------------------------------
     Public Function my_f_____copy_file_to_nc(ByVal sz_Pc_file_name As String, _
                                      ByVal sz_Nc_file_name As String) As Short
-        Dim ret As Short
+        Dim ret As Short = ERR_RET
 
+        ' A PC file that does not exist (the dialog was cancelled) sends nothing.
+        If System.IO.File.Exists(sz_Pc_file_name) Then
+            If CnOsai.CopyFileToNC("", sz_Pc_file_name, sz_Nc_file_name) > 0 Then ret = OK_RET
+        End If
+        If ret = ERR_RET Then
+            Log.write("Error copying " + sz_Pc_file_name + " to " + sz_Nc_file_name + " " + CnOsai.ErrMsg)
+        End If
         Return ret
     End Function
     ' --------------------------------------------------------------------------------------
