@@ -1,0 +1,85 @@
+Imports System.Threading.Tasks
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+<CollectionDefinition("program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of StandIns)
+End Class
+
+' Starts the OPENcontrol stand-in as the README does, on the shipped settings' controller
+' 127.0.0.1, and a second one on 127.0.0.2 in status 6 and mode 1; then reads the settings,
+' the messages and opens the log as the program's start does.
+Public Class StandIns
+    Implements IDisposable
+
+    Private ReadOnly servers As New List(Of Process)
+
+    Public Sub New()
+        Net.ServicePointManager.DefaultConnectionLimit = 100
+        Start("127.0.0.1")
+        Start("127.0.0.2 6 1")
+        IniRead.Ini_read()
+        Message.init()
+        Log.init(IniRead.szLogFileName)
+    End Sub
+
+    Private Sub Start(ByVal args As String)
+        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "OpenControlServer.exe")
+        Dim server As Process = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        servers.Add(server)
+        Assert.StartsWith("OPENcontrol stand-in listening", server.StandardOutput.ReadLine())
+        Task.Run(Function() server.StandardOutput.ReadToEnd())
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each server As Process In servers
+            server.Kill()
+        Next
+    End Sub
+End Class
+
+Module Program
+
+    ' The main form, loaded as the program starts it.
+    Function ShownForm() As FrmMain
+        Dim form As FrmMain = Global.zalveVan.My.MyProject.Forms.FrmMain
+        form.Show()
+        Return form
+    End Function
+
+    Function LogText() As String
+        Using reader As New StreamReader(New FileStream(IniRead.szLogFileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+            Return reader.ReadToEnd()
+        End Using
+    End Function
+
+    ' Where the OPENcontrol stand-in on that host keeps the files put to it.
+    Function StandInFile(ByVal host As String, ByVal ParamArray parts() As String) As String
+        Return Path.Combine({Path.GetTempPath(), "OpenControlServer", host}.Concat(parts).ToArray())
+    End Function
+
+    ' Runs the action on a thread of its own, whose queue no earlier exit has asked to quit, and
+    ' closes each message box that the action opens; returns their captions.
+    Function BoxesClosed(ByVal action As Action) As List(Of String)
+        Dim captions As New List(Of String)
+        Dim worker As New Threading.Thread(
+            Sub()
+                Using ticker As New Timer With {.Interval = 200, .Enabled = True}
+                    AddHandler ticker.Tick,
+                        Sub()
+                            For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                captions.Add(box.Text)
+                                box.Close()
+                            Next
+                        End Sub
+                    action()
+                End Using
+            End Sub)
+        worker.SetApartmentState(Threading.ApartmentState.STA)
+        worker.Start()
+        worker.Join()
+        Return captions
+    End Function
+
+End Module
