@@ -1,4 +1,5 @@
 Imports System.ServiceModel
+Imports System.Threading
 Imports System.Xml.Serialization
 
 Namespace OpenControl
@@ -34,68 +35,80 @@ Namespace OpenControl
             MyBase.New(endpointConfigurationName, remoteAddress)
         End Sub
 
+        ' Under Mono a call made with the window's SynchronizationContext in place may wait for
+        ' work queued on that same, blocked thread; so each call runs with none.
+        Private Shared Function OffTheUiContext(Of T)(ByVal request As Func(Of T)) As T
+            Dim context As SynchronizationContext = SynchronizationContext.Current
+            SynchronizationContext.SetSynchronizationContext(Nothing)
+            Try
+                Return request()
+            Finally
+                SynchronizationContext.SetSynchronizationContext(context)
+            End Try
+        End Function
+
         Public Function BootPhaseEnquiry(ByVal request As BootPhaseEnquiry) As BootPhaseEnquiryR Implements OPENcontrolPortType.BootPhaseEnquiry
-            Return Channel.BootPhaseEnquiry(request)
+            Return OffTheUiContext(Function() Channel.BootPhaseEnquiry(request))
         End Function
 
         Public Function ReadVarWord(ByVal request As ReadVarWord) As ReadVarWordR Implements OPENcontrolPortType.ReadVarWord
-            Return Channel.ReadVarWord(request)
+            Return OffTheUiContext(Function() Channel.ReadVarWord(request))
         End Function
 
         Public Function WriteVarWord(ByVal request As WriteVarWord) As WriteVarWordR Implements OPENcontrolPortType.WriteVarWord
-            Return Channel.WriteVarWord(request)
+            Return OffTheUiContext(Function() Channel.WriteVarWord(request))
         End Function
 
         Public Function WriteVarWordBit(ByVal request As WriteVarWordBit) As WriteVarWordBitR Implements OPENcontrolPortType.WriteVarWordBit
-            Return Channel.WriteVarWordBit(request)
+            Return OffTheUiContext(Function() Channel.WriteVarWordBit(request))
         End Function
 
         Public Function ReadVarDouble(ByVal request As ReadVarDouble) As ReadVarDoubleR Implements OPENcontrolPortType.ReadVarDouble
-            Return Channel.ReadVarDouble(request)
+            Return OffTheUiContext(Function() Channel.ReadVarDouble(request))
         End Function
 
         Public Function WriteVarDouble(ByVal request As WriteVarDouble) As WriteVarDoubleR Implements OPENcontrolPortType.WriteVarDouble
-            Return Channel.WriteVarDouble(request)
+            Return OffTheUiContext(Function() Channel.WriteVarDouble(request))
         End Function
 
         Public Function ReadVarText(ByVal request As ReadVarText) As ReadVarTextR Implements OPENcontrolPortType.ReadVarText
-            Return Channel.ReadVarText(request)
+            Return OffTheUiContext(Function() Channel.ReadVarText(request))
         End Function
 
         Public Function WriteVarText(ByVal request As WriteVarText) As WriteVarTextR Implements OPENcontrolPortType.WriteVarText
-            Return Channel.WriteVarText(request)
+            Return OffTheUiContext(Function() Channel.WriteVarText(request))
         End Function
 
         Public Function GetNcInfo1(ByVal request As GetNcInfo1) As GetNcInfo1R Implements OPENcontrolPortType.GetNcInfo1
-            Return Channel.GetNcInfo1(request)
+            Return OffTheUiContext(Function() Channel.GetNcInfo1(request))
         End Function
 
         Public Function GetOffsetTabRecordII(ByVal request As GetOffsetTabRecordII) As GetOffsetTabRecordIIR Implements OPENcontrolPortType.GetOffsetTabRecordII
-            Return Channel.GetOffsetTabRecordII(request)
+            Return OffTheUiContext(Function() Channel.GetOffsetTabRecordII(request))
         End Function
 
         Public Function PutFile(ByVal request As PutFile) As PutFileR Implements OPENcontrolPortType.PutFile
-            Return Channel.PutFile(request)
+            Return OffTheUiContext(Function() Channel.PutFile(request))
         End Function
 
         Public Function ReadPartProgramMsg(ByVal request As ReadPartProgramMsg) As ReadPartProgramMsgR Implements OPENcontrolPortType.ReadPartProgramMsg
-            Return Channel.ReadPartProgramMsg(request)
+            Return OffTheUiContext(Function() Channel.ReadPartProgramMsg(request))
         End Function
 
         Public Function GetPartProgramLines(ByVal request As GetPartProgramLines) As GetPartProgramLinesR Implements OPENcontrolPortType.GetPartProgramLines
-            Return Channel.GetPartProgramLines(request)
+            Return OffTheUiContext(Function() Channel.GetPartProgramLines(request))
         End Function
 
         Public Function SetProcessMode(ByVal request As SetProcessMode) As SetProcessModeR Implements OPENcontrolPortType.SetProcessMode
-            Return Channel.SetProcessMode(request)
+            Return OffTheUiContext(Function() Channel.SetProcessMode(request))
         End Function
 
         Public Function SelectPartProgramFromDrive(ByVal request As SelectPartProgramFromDrive) As SelectPartProgramFromDriveR Implements OPENcontrolPortType.SelectPartProgramFromDrive
-            Return Channel.SelectPartProgramFromDrive(request)
+            Return OffTheUiContext(Function() Channel.SelectPartProgramFromDrive(request))
         End Function
 
         Public Function GetActivePartProgram(ByVal request As GetActivePartProgram) As GetActivePartProgramR Implements OPENcontrolPortType.GetActivePartProgram
-            Return Channel.GetActivePartProgram(request)
+            Return OffTheUiContext(Function() Channel.GetActivePartProgram(request))
         End Function
     End Class
 
