@@ -16,7 +16,6 @@ Public Class StandIns
     Private ReadOnly servers As New List(Of Process)
 
     Public Sub New()
-        Net.ServicePointManager.DefaultConnectionLimit = 100
         Start("127.0.0.1")
         Start("127.0.0.2 6 1")
         IniRead.Ini_read()
