@@ -85,7 +85,7 @@ Public Class Cndex
 
     Public Function ReadWord(ByVal nProcess As Integer, ByVal nIndex As Integer, ByRef nValue As Short) As Boolean
         If Not Online() Then Return False
-        nValue = 0
+        ' A word never written reads 0, the default that TryGetValue leaves.
         words.TryGetValue(WordKey(nProcess, nIndex), nValue)
         Return True
     End Function
