@@ -59,8 +59,8 @@ Module M_state_machine
     ' 
     ' ---------------------------------------------------------------------
     Public Sub go()
-        ' This uses CnOsai directly, without the b_debug guard of the M_cn_connection helpers, so
-        ' it needs the object created by StartConnection.
+        ' In debug mode StartConnection creates no CnOsai, so the cycle reads nothing.
+        If IniRead.b_debug Then Exit Sub
         Dim bitm As GETINFO1DATA = Nothing
         Dim mach As Byte = CnOsai.GetMachineStatus(1)
         Dim Mode As Byte = CnOsai.GetModeSelected(1)

@@ -23,6 +23,8 @@ Public Class StartTests
         Dim shipped As String = File.ReadAllText(ini)
         File.WriteAllText(ini, shipped.Replace("b_debug=no", "b_debug=yes"))
         Dim form As FrmMain
+        ' A debug start creates no controller object.
+        M_cn_connection.CnOsai = Nothing
         Try
             form = ShownForm()
         Finally
@@ -31,6 +33,8 @@ Public Class StartTests
         Try
             Dim buttons() As Button = {form.BtnSim0, form.BtnSim1, form.BtnSim2, form.BtnSim3, form.BtnSim4, form.BtnSim5}
             Assert.True(form.LblSimPrgSent1.Visible And form.LblSimPrgSent2.Visible)
+            ' The cycle, as the timer's tick runs it, keeps the program alive.
+            M_state_machine.go()
             For Each clicked As Button In {form.BtnSim3, form.BtnSim1}
                 clicked.PerformClick()
                 For Each button As Button In buttons
