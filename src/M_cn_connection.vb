@@ -39,6 +39,7 @@ Module M_cn_connection
                     CnOsai = New Open_Series(IniRead.szNameNC, IniRead.b_debug, 2)
                 Else
                     If IniRead.b_force_S10WLK32 Then
+                        Exit Sub
                     Else
                         If IniRead.b_no_WinNBI Then
                             CnOsai = New ComCNOSAIVB6(IniRead.szNameNC, False)
@@ -123,6 +124,7 @@ Module M_cn_connection
                     Try
                         nret = CnOsai.ReadShortVar(my_var, 1)
                     Catch ex As Exception
+                        nret = ComCNOsai.ERRORVALUE
                         MsgBox(ex.Message, vbOKOnly, "check connection ")
                     End Try
 

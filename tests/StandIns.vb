@@ -47,6 +47,24 @@ Module Program
         Return form
     End Function
 
+    ' The main form as the program starts it with the shipped settings changed, each pair of
+    ' strings an old text and its new one; no controller object is left from an earlier start.
+    Function StartedWith(ByVal ParamArray changes() As String) As FrmMain
+        Dim ini As String = Path.Combine(Application.StartupPath, "zalveVan.ini")
+        Dim shipped As String = File.ReadAllText(ini)
+        Dim changed As String = shipped
+        For i As Integer = 0 To changes.Length - 1 Step 2
+            changed = changed.Replace(changes(i), changes(i + 1))
+        Next
+        File.WriteAllText(ini, changed)
+        M_cn_connection.CnOsai = Nothing
+        Try
+            Return ShownForm()
+        Finally
+            File.WriteAllText(ini, shipped)
+        End Try
+    End Function
+
     Function LogText() As String
         Using reader As New StreamReader(New FileStream(IniRead.szLogFileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
             Return reader.ReadToEnd()

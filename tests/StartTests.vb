@@ -19,17 +19,7 @@ Public Class StartTests
 
     <Fact>
     Sub Debug_mode_highlights_the_simulation_button_clicked_and_greys_the_others()
-        Dim ini As String = Path.Combine(Application.StartupPath, "zalveVan.ini")
-        Dim shipped As String = File.ReadAllText(ini)
-        File.WriteAllText(ini, shipped.Replace("b_debug=no", "b_debug=yes"))
-        Dim form As FrmMain
-        ' A debug start creates no controller object.
-        M_cn_connection.CnOsai = Nothing
-        Try
-            form = ShownForm()
-        Finally
-            File.WriteAllText(ini, shipped)
-        End Try
+        Dim form As FrmMain = StartedWith("b_debug=no", "b_debug=yes")
         Try
             Dim buttons() As Button = {form.BtnSim0, form.BtnSim1, form.BtnSim2, form.BtnSim3, form.BtnSim4, form.BtnSim5}
             Assert.True(form.LblSimPrgSent1.Visible And form.LblSimPrgSent2.Visible)
@@ -44,6 +34,35 @@ Public Class StartTests
             Assert.Equal(1, form.n_simulated_index)
         Finally
             form.Close()
+            IniRead.Ini_read()
+        End Try
+    End Sub
+
+    <Fact>
+    Sub A_start_with_b_force_S10WLK32_over_WinNBI_creates_no_connection_and_the_cycle_reads_nothing()
+        Dim form As FrmMain = StartedWith("b_open_control=yes", "b_open_control=no", "b_force_S10WLK32=no", "b_force_S10WLK32=yes")
+        Try
+            Assert.Null(M_cn_connection.CnOsai)
+            Assert.True(form.Tmr_Main.Enabled)
+            M_state_machine.go()
+        Finally
+            form.Close()
+            IniRead.Ini_read()
+        End Try
+    End Sub
+
+    <Fact>
+    Sub A_controller_that_cannot_be_reached_fails_the_connection_check()
+        IniRead.szNameNC = "127.0.0.4"
+        Try
+            Dim captions As List(Of String) = BoxesClosed(
+                Sub()
+                    M_cn_connection.StartConnection()
+                    M_cn_connection.CheckConnection()
+                End Sub)
+            Assert.Equal(Message.msg(13), captions.Last())
+            Assert.Contains(Message.msg(13) & " - ", LogText())
+        Finally
             IniRead.Ini_read()
         End Try
     End Sub
