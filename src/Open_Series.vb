@@ -49,18 +49,19 @@ Public Class Open_Series
                 O_BootPhaseEnquiry(PhaseCN, ErrClass, ErrNum)
 
             Catch ex As Exception
+                PhaseCN = 0
                 Dim szErrMsg As String = "Controllo non connesso !!!" & vbCrLf & ex.Message
                 MsgBox(szErrMsg)
             End Try
 
             ' Only boot phase 4 counts as connected. Any other phase leaves Connected False, and
-            ' the message text carries ErrNum from the enquiry.
+            ' the message text carries that phase.
             If PhaseCN = 4 Then
 
                 Connected = True
 
             Else
-                MsgBox("Boot phase " & ErrNum)
+                MsgBox("Boot phase " & PhaseCN)
             End If
 
         End If
@@ -165,7 +166,7 @@ Public Class Open_Series
         Output = OsaiServer.ReadVarWord(Input)
 
         If Output.retval > 0 Then
-            myValue(0) = CType(Output.Value(0), Short)
+            myValue(0) = UShortToShort(Output.Value(0))
             ' Tests one bit of the word. With a word of 10 and nBit 1 the mask is 2, so the result
             ' is 1; with nBit 2 the mask is 4, so the result is 0. A set bit always returns 1,
             ' never the mask value.
@@ -380,7 +381,7 @@ Public Class Open_Series
         Dim nIndex As Integer = 1
         Dim nNumVar As Integer = -1
 
-        Dim Input As OpenControl.WriteVarWord = New OpenControl.WriteVarWord()
+        Dim Input As OpenControl.WriteVarDouble = New OpenControl.WriteVarDouble()
         ValuesDouble(0) = dValue
         If Not Debug Then      'debug=false
             Input.Code = 41
@@ -388,9 +389,9 @@ Public Class Open_Series
             Input.Process = CType(nProcess, UShort)
             Input.Index = CType(szVar.nAddress, UShort)
             ReDim Input.Value(0)
-            Input.Value(0) = CType(ValuesDouble(0), UShort)
+            Input.Value(0) = ValuesDouble(0)
 
-            Dim Output = OsaiServer.WriteVarWord(Input)
+            Dim Output = OsaiServer.WriteVarDouble(Input)
 
             If Output.retval > 0 Then
                 Return True
@@ -484,7 +485,7 @@ Public Class Open_Series
         If Output.retval > 0 Then
             Return Output.retval
         Else
-            Return Output.retval
+            Return False
 
         End If
 
@@ -675,7 +676,7 @@ Public Class Open_Series
         Dim Output As OpenControl.GetNcInfo1R = OsaiServer.GetNcInfo1(Input)
 
         If Output.retval > 0 Then
-            Return Output.GetInfo.progrtool
+            Return Output.GetInfo.actualtool
         Else
             Return 0
         End If
@@ -877,9 +878,7 @@ Public Class Open_Series
     End Function
     Public Overrides Function CopyFileToNC(ByVal sz_logical_drive As String, ByVal sz_source_filename As String, ByVal sz_dest_filename As String) As Short
 
-        ' VB strings have no escape sequences, so the target path holds two backslashes after
-        ' PROGRAMS.
-        Return PutFile(sz_source_filename, "PROGRAMS\\" & sz_dest_filename, ErrClass, ErrNum, 0)
+        Return PutFile(sz_source_filename, "PROGRAMS\" & sz_dest_filename, ErrClass, ErrNum, 0)
 
     End Function
     Public Overrides Function PutFile(ByRef szPathFile As String, ByVal szTargetPath As String, ByRef nErrClass As UInt32, ByRef nErrNum As UInt32, ByRef FileSize As Integer) As Integer

@@ -1,5 +1,4 @@
 Imports System.Net
-Imports System.Text
 
 <Collection("program")>
 Public Class OpenControlTests
@@ -34,26 +33,20 @@ Public Class OpenControlTests
     End Sub
 
     <Fact>
-    Sub A_negative_value_written_reads_back()
+    Sub A_negative_word_its_top_bit_and_a_double_read_back()
         M_cn_connection.StartConnection()
         M_cn_connection.Write_NC_var(IniRead.nVar_prg_1_ok, -2)
         Assert.Equal(CShort(-2), M_cn_connection.Read_Nc_var(IniRead.nVar_prg_1_ok))
+        Dim var As New ComCNOsai.stVAR With {.nAddress = IniRead.nVar_prg_1_ok, .nBit = 15, .nNumCn = 1, .szVarName = ""}
+        Assert.Equal(CShort(1), M_cn_connection.CnOsai.ReadBoolVar(var, 1))
+        Assert.True(M_cn_connection.CnOsai.WriteDoubleVar(var, -1.5, 1))
+        Assert.Equal(-1.5, M_cn_connection.CnOsai.ReadDoubleVar(var, 1))
     End Sub
 
     <Fact>
     Sub A_boot_phase_other_than_4_leaves_the_session_unconnected()
         ' A controller still booting: it answers phase 2.
-        Dim controller As New HttpListener()
-        controller.Prefixes.Add("http://127.0.0.3:8080/")
-        controller.Start()
-        controller.BeginGetContext(
-            Sub(result)
-                Dim context As HttpListenerContext = controller.EndGetContext(result)
-                Dim reply() As Byte = Encoding.UTF8.GetBytes("<s:Envelope xmlns:s=""http://schemas.xmlsoap.org/soap/envelope/""><s:Body><BootPhaseEnquiryResponse xmlns=""urn:OPENcontrol""><BootPhaseEnquiryResult><retval>1</retval><Phase>2</Phase></BootPhaseEnquiryResult></BootPhaseEnquiryResponse></s:Body></s:Envelope>")
-                context.Response.ContentType = "text/xml; charset=utf-8"
-                context.Response.OutputStream.Write(reply, 0, reply.Length)
-                context.Response.Close()
-            End Sub, Nothing)
+        Dim booting As HttpListener = Controller("127.0.0.3", New Dictionary(Of String, String) From {{"BootPhaseEnquiry", "<retval>1</retval><Phase>2</Phase>"}})
         IniRead.szNameNC = "127.0.0.3"
         Try
             Dim captions As List(Of String) = BoxesClosed(AddressOf M_cn_connection.StartConnection)
@@ -61,9 +54,27 @@ Public Class OpenControlTests
             Assert.Equal(Message.msg(10), captions(1))
             Assert.False(M_cn_connection.CnOsai.Connected)
         Finally
-            controller.Close()
+            booting.Close()
             IniRead.Ini_read()
         End Try
+    End Sub
+
+    <Fact>
+    Sub A_refused_mode_change_the_actual_tool_and_a_lost_controller_are_told_as_they_are()
+        Dim machine As HttpListener = Controller("127.0.0.3", New Dictionary(Of String, String) From {
+            {"BootPhaseEnquiry", "<retval>1</retval><Phase>4</Phase>"},
+            {"SetProcessMode", "<retval>-1</retval><ErrClass>3</ErrClass><ErrNum>7</ErrNum>"},
+            {"GetNcInfo1", "<retval>1</retval><GetInfo><actualtool>5</actualtool><progrtool>7</progrtool></GetInfo>"}})
+        Dim session As New Open_Series("127.0.0.3", False)
+        Try
+            Assert.True(session.OpenSession())
+            Assert.False(session.SetAutoMode())
+            Assert.Equal(5.0, session.GetActualTool())
+        Finally
+            machine.Close()
+        End Try
+        BoxesClosed(Sub() session.OpenSession())
+        Assert.False(session.Connected)
     End Sub
 
 End Class

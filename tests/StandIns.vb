@@ -1,4 +1,7 @@
+Imports System.Net
+Imports System.Text
 Imports System.Threading.Tasks
+Imports System.Xml.Linq
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -63,6 +66,27 @@ Module Program
         Finally
             File.WriteAllText(ini, shipped)
         End Try
+    End Function
+
+    ' A controller of the test's own on port 8080 of host: it answers each request named in
+    ' results with those fields in its result, until closed.
+    Function Controller(ByVal host As String, ByVal results As Dictionary(Of String, String)) As HttpListener
+        Dim listener As New HttpListener()
+        listener.Prefixes.Add("http://" & host & ":8080/")
+        listener.Start()
+        ' The loop ends with the exception that GetContext throws once the listener is closed.
+        Task.Run(
+            Sub()
+                Do
+                    Dim context As HttpListenerContext = listener.GetContext()
+                    Dim name As String = XDocument.Load(context.Request.InputStream).Descendants().First(Function(e) e.Name.LocalName = "Body").Elements().First().Name.LocalName
+                    Dim reply() As Byte = Encoding.UTF8.GetBytes("<s:Envelope xmlns:s=""http://schemas.xmlsoap.org/soap/envelope/""><s:Body><" & name & "Response xmlns=""urn:OPENcontrol""><" & name & "Result>" & results(name) & "</" & name & "Result></" & name & "Response></s:Body></s:Envelope>")
+                    context.Response.ContentType = "text/xml; charset=utf-8"
+                    context.Response.OutputStream.Write(reply, 0, reply.Length)
+                    context.Response.Close()
+                Loop
+            End Sub)
+        Return listener
     End Function
 
     Function LogText() As String

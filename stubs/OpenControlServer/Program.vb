@@ -2,9 +2,10 @@
 ' machine tool's controller, which is not to be had here. Start it as
 '     mono OpenControlServer.exe HOST [STATUS [MODE]]
 ' It listens on http://HOST:8080/ and answers the SOAP requests that the program's jobs send:
-' BootPhaseEnquiry (phase 4, booted), ReadVarWord and WriteVarWord (a word memory kept per code,
-' process and index), GetNcInfo1 (its status and mode, 2 and 2 unless given) and PutFile (the
-' data goes to <temp>/OpenControlServer/HOST/<PathName>). Any other request gets a SOAP fault.
+' BootPhaseEnquiry (phase 4, booted), ReadVarWord, WriteVarWord, ReadVarDouble and WriteVarDouble
+' (a memory of words and doubles kept per code, process and index), GetNcInfo1 (its status and
+' mode, 2 and 2 unless given) and PutFile (the data goes to <temp>/OpenControlServer/HOST/<PathName>).
+' Any other request gets a SOAP fault.
 Module Program
 
     ReadOnly SOAP As XNamespace = "http://schemas.xmlsoap.org/soap/envelope/"
@@ -48,7 +49,7 @@ Module Program
         Select Case name
             Case "BootPhaseEnquiry"
                 Return Result(name, New XElement(OC + "Phase", 4))
-            Case "ReadVarWord"
+            Case "ReadVarWord", "ReadVarDouble"
                 Dim values As New XElement(OC + "Value")
                 For i As Integer = 0 To CInt(Field(request, "NumVar")) - 1
                     Dim value As String = Nothing
@@ -56,7 +57,7 @@ Module Program
                     values.Add(New XElement(OC + "item", value))
                 Next
                 Return Result(name, values)
-            Case "WriteVarWord"
+            Case "WriteVarWord", "WriteVarDouble"
                 Dim i As Integer = 0
                 For Each item As XElement In request.Descendants().First(Function(e) e.Name.LocalName = "Value").Elements()
                     words(WordKey(request, i)) = item.Value
