@@ -101,7 +101,7 @@ Public Class FrmMain
         ' process name.
         If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then
             MessageBox.Show("Another copy of this program is already running", "More than 1 copy not allowed", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Application.Exit()
+            End
         End If
 
     End Sub
