@@ -61,7 +61,7 @@ Module M_state_machine
     Public Sub go()
         ' In debug mode, and with b_force_S10WLK32 without OPENcontrol, StartConnection creates no
         ' CnOsai, so the cycle reads nothing.
-        If IniRead.b_debug Or CnOsai Is Nothing Then Exit Sub
+        If CnOsai Is Nothing Then Exit Sub
         Dim bitm As GETINFO1DATA = Nothing
         Dim mach As Byte = CnOsai.GetMachineStatus(1)
         Dim Mode As Byte = CnOsai.GetModeSelected(1)
