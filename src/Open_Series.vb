@@ -1,5 +1,3 @@
-Imports System.Runtime.InteropServices
-Imports System.Xml.XPath
 Imports CndexLinkDotNet
 Imports System.Text
 ''' <summary>
@@ -156,7 +154,7 @@ Public Class Open_Series
         Dim Output As OpenControl.ReadVarWordR
         Dim myValue(0) As Short
 
-        Input.NumVar = CType(1, UShort)
+        Input.NumVar = 1
         Input.Process = CType(nProcess, UShort)
         ' Code 21 is the same area used by ReadShortVar, WriteShortVar and WriteBoolVar, so reads
         ' and writes of szVar.nAddress address the same word.
@@ -182,14 +180,10 @@ Public Class Open_Series
     End Function
 
     Public Overrides Function ReadShortVar(ByVal szVar As ComCNOsai.stVAR, Optional ByVal nProcess As Integer = 1) As Short
-        Dim nValue(0) As Short
-        Dim nIndex As UShort = 1
-        Dim nNumVar As UShort = 1
-        Dim nValueInt(-1) As UShort
         Dim Input As OpenControl.ReadVarWord = New OpenControl.ReadVarWord()
         Input.Code = 21
         Input.Index = CType(szVar.nAddress, UShort)
-        Input.NumVar = CType(1, UShort)
+        Input.NumVar = 1
         Input.Process = CType(nProcess, UShort)
 
         Dim Output As OpenControl.ReadVarWordR
@@ -209,24 +203,19 @@ Public Class Open_Series
 
     End Function
     Public Overrides Function ReadDoubleVar(ByVal szVar As ComCNOsai.stVAR, Optional ByVal nProcess As Integer = 1) As Double
-        Dim nIndex As UShort = 1
-        Dim nNumVar As UShort = 1
-        Dim nGValue As Double = 0
-
         Dim Input As OpenControl.ReadVarDouble = New OpenControl.ReadVarDouble()
         Input.Code = 41
         Input.Index = CType(szVar.nAddress, UShort)
-        Input.NumVar = CType(1, UShort)
+        Input.NumVar = 1
         Input.Process = CType(nProcess, UShort)
 
         Dim Output As OpenControl.ReadVarDoubleR = OsaiServer.ReadVarDouble(Input)
         If (Output.retval > 0) Then
-            nGValue = Output.Value(0)
-            Return nGValue
+            Return Output.Value(0)
         Else
-            ' -9999 marks a failed read and cannot be told apart from a stored -9999. ErrClass and
-            ' ErrNum are not updated here.
-            Return -9999
+            ' ERRORVALUE marks a failed read and cannot be told apart from a stored -9999. ErrClass
+            ' and ErrNum are not updated here.
+            Return ERRORVALUE
         End If
 
     End Function
@@ -235,16 +224,12 @@ Public Class Open_Series
     Public Overrides Function ReadVarE(ByVal szVar As ComCNOsai.stVAR, Optional ByVal nProcess As Integer = 1) As Double
 
 
-        Dim myValue(0) As Short
-        Dim nIndex As UShort = 1
-
-
         Dim Input As OpenControl.ReadVarDouble = New OpenControl.ReadVarDouble()
 
         Input.Code = 46
 
         Input.Index = CType(szVar.nAddress, UShort)
-        Input.NumVar = CType(1, UShort)
+        Input.NumVar = 1
         Input.Process = CType(nProcess, UShort)
 
         Dim Output As OpenControl.ReadVarDoubleR = OsaiServer.ReadVarDouble(Input)
@@ -253,7 +238,7 @@ Public Class Open_Series
 
             Return Output.Value(0)
         Else
-            Return -9999
+            Return ERRORVALUE
 
 
         End If
@@ -261,17 +246,13 @@ Public Class Open_Series
 
     Public Overrides Function ReadVarL(ByVal szVar As ComCNOsai.stVAR, Optional ByVal nProcess As Integer = 1) As Double
 
-        Dim myValue(0) As Short
-        Dim nIndex As UShort = 1
-
-
         Dim Input As OpenControl.ReadVarDouble = New OpenControl.ReadVarDouble()
 
         ' ReadVarL and WriteVarL share L_CODE, so changing it moves both the read and the write.
         Input.Code = L_CODE
 
         Input.Index = CType(szVar.nAddress, UShort)
-        Input.NumVar = CType(1, UShort)
+        Input.NumVar = 1
         Input.Process = CType(nProcess, UShort)
 
         Dim Output As OpenControl.ReadVarDoubleR = OsaiServer.ReadVarDouble(Input)
@@ -280,7 +261,7 @@ Public Class Open_Series
 
             Return Output.Value(0)
         Else
-            Return -9999
+            Return ERRORVALUE
 
 
         End If
@@ -289,12 +270,10 @@ Public Class Open_Series
     End Function
 
     Public Overrides Function ReadVarMW(ByVal szVar As ComCNOsai.stVAR, Optional ByVal nProcess As Integer = 1) As UShort
-        Dim nValue As UShort = 1
-
         Dim Input As OpenControl.ReadVarWord = New OpenControl.ReadVarWord()
         Input.Code = 20
         Input.Index = CType(szVar.nAddress, UShort)
-        Input.NumVar = CType(1, UShort)
+        Input.NumVar = 1
         Input.Process = CType(nProcess, UShort)
 
         Dim Output As OpenControl.ReadVarWordR
@@ -313,13 +292,7 @@ Public Class Open_Series
     End Function
 
     Public Overrides Function WriteBoolVar(ByVal szVar As ComCNOsai.stVAR, ByVal nValue As Short, Optional ByVal nProcess As Integer = 1) As Boolean
-        Dim myValue(0) As Short
-        Dim nIndex As Integer = 1
-        Dim nNumVar As Integer = -1
-
-
         Dim Input As OpenControl.WriteVarWordBit = New OpenControl.WriteVarWordBit()
-        myValue(0) = nValue
         If Not Debug Then      'debug=false
             Input.Code = 21
             Input.Process = CType(nProcess, UShort)
@@ -345,13 +318,7 @@ Public Class Open_Series
     End Function
 
     Public Overrides Function WriteShortVar(ByVal szVar As ComCNOsai.stVAR, ByVal nValue As Short, Optional ByVal nProcess As Integer = 1) As Boolean
-        Dim myValue(0) As Short
-        Dim nIndex As Integer = 1
-        Dim nNumVar As Integer = -1
-
-
         Dim Input As OpenControl.WriteVarWord = New OpenControl.WriteVarWord()
-        myValue(0) = nValue
         If Not Debug Then      'debug=false
             Input.Code = 21
             Input.NumVar = 1
@@ -360,7 +327,7 @@ Public Class Open_Series
             ReDim Input.Value(0)
             ' Negative values are sent as their two's-complement bit pattern, for example -2 as
             ' 65534.
-            Input.Value(0) = ShortToUShort(myValue(0))
+            Input.Value(0) = ShortToUShort(nValue)
             Dim Output = OsaiServer.WriteVarWord(Input)
 
             If Output.retval > 0 Then
@@ -377,19 +344,14 @@ Public Class Open_Series
     End Function
 
     Public Overrides Function WriteDoubleVar(ByVal szVar As ComCNOsai.stVAR, ByVal dValue As Double, Optional ByVal nProcess As Integer = 1) As Boolean
-        Dim ValuesDouble(0) As Double
-        Dim nIndex As Integer = 1
-        Dim nNumVar As Integer = -1
-
         Dim Input As OpenControl.WriteVarDouble = New OpenControl.WriteVarDouble()
-        ValuesDouble(0) = dValue
         If Not Debug Then      'debug=false
             Input.Code = 41
             Input.NumVar = 1
             Input.Process = CType(nProcess, UShort)
             Input.Index = CType(szVar.nAddress, UShort)
             ReDim Input.Value(0)
-            Input.Value(0) = ValuesDouble(0)
+            Input.Value(0) = dValue
 
             Dim Output = OsaiServer.WriteVarDouble(Input)
 
@@ -409,19 +371,14 @@ Public Class Open_Series
 
     Public Overrides Function WriteVarE(ByVal szVar As ComCNOsai.stVAR, ByVal nValue As Double, Optional ByVal nProcess As Integer = 1) As Boolean
 
-        Dim ValuesDouble(0) As Double
-        Dim nIndex As Integer = 1
-        Dim nNumVar As Integer = -1
-
         Dim Input As OpenControl.WriteVarDouble = New OpenControl.WriteVarDouble()
-        ValuesDouble(0) = nValue
         If Not Debug Then      'debug=false
             Input.Code = 46
             Input.NumVar = 1
             Input.Process = CType(nProcess, UShort)
             Input.Index = CType(szVar.nAddress, UShort)
             ReDim Input.Value(0)
-            Input.Value(0) = ValuesDouble(0)
+            Input.Value(0) = nValue
 
             Dim Output = OsaiServer.WriteVarDouble(Input)
 
@@ -440,19 +397,14 @@ Public Class Open_Series
 
     Public Overrides Function WriteVarL(ByVal szVar As ComCNOsai.stVAR, ByVal nValue As Double, Optional ByVal nProcess As Integer = 1) As Boolean
 
-        Dim ValuesDouble(0) As Double
-        Dim nIndex As Integer = 1
-        Dim nNumVar As Integer = -1
-
         Dim Input As OpenControl.WriteVarDouble = New OpenControl.WriteVarDouble()
-        ValuesDouble(0) = nValue
         If Not Debug Then      'debug=false
             Input.Code = L_CODE
             Input.NumVar = 1
             Input.Process = CType(nProcess, UShort)
             Input.Index = CType(szVar.nAddress, UShort)
             ReDim Input.Value(0)
-            Input.Value(0) = ValuesDouble(0)
+            Input.Value(0) = nValue
 
             Dim Output = OsaiServer.WriteVarDouble(Input)
 
@@ -473,7 +425,7 @@ Public Class Open_Series
     Public Overrides Function SetAutoMode(Optional ByVal nProcess As Integer = 1) As Boolean
 
 
-        Dim Output As OpenControl.SetProcessModeR = New OpenControl.SetProcessModeR()
+        Dim Output As OpenControl.SetProcessModeR
 
         Dim Input As OpenControl.SetProcessMode = New OpenControl.SetProcessMode()
 
@@ -514,7 +466,7 @@ Public Class Open_Series
     Public Overrides Function ActivatePP(ByVal szPartPrg As String, Optional ByVal nProcess As UShort = 1) As Short
 
 
-        Dim Output As OpenControl.SelectPartProgramFromDriveR = New OpenControl.SelectPartProgramFromDriveR()
+        Dim Output As OpenControl.SelectPartProgramFromDriveR
         Dim Input As OpenControl.SelectPartProgramFromDrive = New OpenControl.SelectPartProgramFromDrive()
         Input.PPName = szPartPrg
         Input.ProcNum = nProcess
@@ -701,7 +653,7 @@ Public Class Open_Series
     End Function
     Public Overrides Function GetActualToolLen(ByVal nRecord As UInteger) As Double
         Dim input As OpenControl.GetOffsetTabRecordII = New OpenControl.GetOffsetTabRecordII
-        input.RecordNum = CType(nRecord, UInteger)
+        input.RecordNum = nRecord
         Dim output As OpenControl.GetOffsetTabRecordIIR = OsaiServer.GetOffsetTabRecordII(input)
 
         If output.retval > 0 Then
@@ -722,7 +674,7 @@ Public Class Open_Series
     Public Overrides Function GetActualToolDiam(ByVal nRecord As UInteger) As Double
 
         Dim input As OpenControl.GetOffsetTabRecordII = New OpenControl.GetOffsetTabRecordII
-        input.RecordNum = CType(nRecord, UInteger)
+        input.RecordNum = nRecord
         Dim output As OpenControl.GetOffsetTabRecordIIR = OsaiServer.GetOffsetTabRecordII(input)
 
         If output.retval > 0 Then
@@ -737,7 +689,7 @@ Public Class Open_Series
     Public Overrides Function GetActualToolDiam2(ByVal nRecord As UInteger) As Double
 
         Dim input As OpenControl.GetOffsetTabRecordII = New OpenControl.GetOffsetTabRecordII
-        input.RecordNum = CType(nRecord, UInteger)
+        input.RecordNum = nRecord
 
         Dim output As OpenControl.GetOffsetTabRecordIIR = OsaiServer.GetOffsetTabRecordII(input)
 
@@ -885,7 +837,7 @@ Public Class Open_Series
         Dim Input As OpenControl.PutFile = New OpenControl.PutFile()
 
 
-        Dim Output As New OpenControl.PutFileR
+        Dim Output As OpenControl.PutFileR
 
         Input.PathName = szTargetPath
         Dim szText As String = ""
@@ -912,8 +864,6 @@ Public Class Open_Series
     End Function
     Public Overrides Function ReadDisMsg(Optional ByVal nProcess As Integer = 1, Optional ByVal nMac As Integer = 1) As String
 
-        Dim s As String
-
         Dim Input As OpenControl.ReadPartProgramMsg = New OpenControl.ReadPartProgramMsg()
 
         Input.ProcNum = CType(nProcess, UShort)
@@ -922,10 +872,7 @@ Public Class Open_Series
 
         If Output.retval > 0 Then
 
-            s = Output.PartProgramMsg
-
-
-            Return s
+            Return Output.PartProgramMsg
 
         Else
             mErrMsg = "Error on reading DIS messages"
