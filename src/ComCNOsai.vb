@@ -162,15 +162,15 @@ Public Class ComCNOsai
     End Function
 
     Public Overridable Function ReadDoubleVar(ByVal szVar As stVAR, Optional ByVal nProcess As Integer = 1) As Double
-        Return Not_available(-9999.0)
+        Return Not_available(Of Double)(ERRORVALUE)
     End Function
 
     Public Overridable Function ReadVarE(ByVal szVar As stVAR, Optional ByVal nProcess As Integer = 1) As Double
-        Return Not_available(-9999.0)
+        Return Not_available(Of Double)(ERRORVALUE)
     End Function
 
     Public Overridable Function ReadVarL(ByVal szVar As stVAR, Optional ByVal nProcess As Integer = 1) As Double
-        Return Not_available(-9999.0)
+        Return Not_available(Of Double)(ERRORVALUE)
     End Function
 
     Public Overridable Function ReadVarMW(ByVal szVar As stVAR, Optional ByVal nProcess As Integer = 1) As UShort

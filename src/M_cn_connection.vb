@@ -128,8 +128,8 @@ Module M_cn_connection
                         MsgBox(ex.Message, vbOKOnly, "check connection ")
                     End Try
 
-                    ' Any value other than -9999 counts as a working connection.
-                    If nret <> -9999 Then
+                    ' Any value other than ERRORVALUE counts as a working connection.
+                    If nret <> ComCNOsai.ERRORVALUE Then
                         b_error = False
                         Exit Do
                     End If

@@ -87,7 +87,7 @@ Module M_state_machine
         var_read.nNumCn = 1
         var_read.szVarName = ""
 
-        ' CheckConnection treats -9999 from this same call as a lost connection.
+        ' CheckConnection treats ERRORVALUE from this same call as a lost connection.
         Dim rr As Short = CnOsai.ReadShortVar(var_read, 1)
         ss = ss + Chr(13) + Chr(10)
         ss = ss + "Variabile " + IniRead.nVar_NC_state.ToString + ": " + rr.ToString
