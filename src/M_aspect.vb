@@ -1,6 +1,3 @@
-Imports System.IO.Directory
-Imports System.IO.File
-
 Module M_aspect
 
     ' --------------------------------------------------------------------------------

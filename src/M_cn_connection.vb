@@ -236,8 +236,6 @@ Module M_cn_connection
     ' --------------------------------------------------------------------------------------
     Function Check_NC_running() As Boolean
 
-        Dim d As GETINFO1DATA
-        d.rap_feed_ov = 0
         ' Starts True. Statuses 1, 6, 8 and 9 give False and 2 gives True; 3 to 5, any other
         ' status or a failed query leave True.
         Check_NC_running = True
@@ -277,8 +275,6 @@ Module M_cn_connection
     ' --------------------------------------------------------------------------------------
     Function Get_NC_status(ByRef n_NC_sub_status As Short) As Short
         Dim ret As Short
-        Dim d As GETINFO1DATA
-        d.rap_feed_ov = 0
 
         Dim proc As PROCDATA
 

@@ -1,4 +1,3 @@
-Imports CndexLinkDotNet
 Imports System.Text
 ''' <summary>
 ''' Client for the controller's OPENcontrol web service. Each method sends one synchronous request,
