@@ -55,7 +55,7 @@ Public Class FrmMain
         Terminate_properly()
 
     End Sub
-    Private Sub Form1_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub FrmMain_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Terminate_properly()
     End Sub
 

@@ -1,5 +1,3 @@
-Imports CndexLinkDotNet.Cndex
-
 Module M_state_machine
 
     ' --------------------------------------------------------------------------------------
@@ -62,23 +60,22 @@ Module M_state_machine
         ' In debug mode, and with b_force_S10WLK32 without OPENcontrol, StartConnection creates no
         ' CnOsai, so the cycle reads nothing.
         If CnOsai Is Nothing Then Exit Sub
-        Dim bitm As GETINFO1DATA = Nothing
         Dim mach As Byte = CnOsai.GetMachineStatus(1)
         Dim Mode As Byte = CnOsai.GetModeSelected(1)
 
         ' Bit weights are 1 connected, 2 status 2 in mode 2, 8 status 6, 16 mode not 2, 32 status
         ' 9; 4 is never set. Connected, status 6, mode 1 gives 1 + 8 + 16 = 25.
-        Dim nBitlet As Short = 0
-        If CnOsai.Connected Then nBitlet = nBitlet + 1
-        If mach = 2 And Mode = 2 Then nBitlet = nBitlet + 2
-        If mach = 6 Then nBitlet = nBitlet + 8
-        If Mode <> 2 Then nBitlet = nBitlet + 16
-        If mach = 9 Then nBitlet = nBitlet + 32
+        Dim nBitmap As Short = 0
+        If CnOsai.Connected Then nBitmap = nBitmap + 1
+        If mach = 2 And Mode = 2 Then nBitmap = nBitmap + 2
+        If mach = 6 Then nBitmap = nBitmap + 8
+        If Mode <> 2 Then nBitmap = nBitmap + 16
+        If mach = 9 Then nBitmap = nBitmap + 32
 
         Dim ss As String
         ss = "--------------" + Chr(13) + Chr(10)
         ss = ss + "Bitmap IOB:" + Chr(13) + Chr(10)
-        ss = ss + nBitlet.ToString + Chr(13) + Chr(10)
+        ss = ss + nBitmap.ToString + Chr(13) + Chr(10)
         ss = ss + "--------------" + Chr(13) + Chr(10) + Chr(13) + Chr(10)
 
         Dim var_read As ComCNOsai.stVAR
